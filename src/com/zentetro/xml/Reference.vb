@@ -8,6 +8,86 @@ Imports System.Xml.Serialization
 Namespace com.zentetro.xml
 
     ''' <summary>
+    ''' Proxy for the gateway's SOAP service. The address comes from the appSettings entry
+    ''' "BelnoRia.com.zentetro.xml.ISOAPServerservice" in the program's App.config.
+    ''' </summary>
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Web.Services.WebServiceBindingAttribute(Name:="ISOAPServerbinding", [Namespace]:="http://xml.zentetro.com")>  _
+    Public Class ISOAPServerservice
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+
+        Public Sub New()
+            MyBase.New
+            Me.Url = System.Configuration.ConfigurationManager.AppSettings("BelnoRia.com.zentetro.xml.ISOAPServerservice")
+        End Sub
+
+        <SoapDocumentMethodAttribute("http://xml.zentetro.com/SendTextSMS", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
+        Public Function SendTextSMS(ByVal serialNumber As String, ByVal smsKey As String, ByVal recipient As String, ByVal textMsg As String, ByVal replyEmail As String, ByVal originator As String, ByVal msgType As Integer, ByRef msgID As String) As Integer
+            Dim results() As Object = Me.Invoke("SendTextSMS", New Object() {serialNumber, smsKey, recipient, textMsg, replyEmail, originator, msgType, msgID})
+            msgID = CType(results(1),String)
+            Return CType(results(0),Integer)
+        End Function
+
+        <SoapDocumentMethodAttribute("http://xml.zentetro.com/SendSMS2", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
+        Public Function SendSMS2(ByVal serialNumber As String, ByVal smsKey As String, ByVal recipient As String, ByVal content As Byte(), ByVal extraParam As String, ByVal originator As String, ByVal replyEmail As String, ByVal schedule As String, ByVal msgType As Integer, ByVal reserved As Integer, ByRef msgID As String) As Integer
+            Dim results() As Object = Me.Invoke("SendSMS2", New Object() {serialNumber, smsKey, recipient, content, extraParam, originator, replyEmail, schedule, msgType, reserved, msgID})
+            msgID = CType(results(1),String)
+            Return CType(results(0),Integer)
+        End Function
+
+        <SoapDocumentMethodAttribute("http://xml.zentetro.com/SendWAPSI", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
+        Public Function SendWAPSI(ByVal serialNumber As String, ByVal smsKey As String, ByVal recipient As String, ByVal url As String, ByVal content As String, ByVal replyEmail As String, ByRef msgID As String) As Integer
+            Dim results() As Object = Me.Invoke("SendWAPSI", New Object() {serialNumber, smsKey, recipient, url, content, replyEmail, msgID})
+            msgID = CType(results(1),String)
+            Return CType(results(0),Integer)
+        End Function
+
+        <SoapDocumentMethodAttribute("http://xml.zentetro.com/SendBinarySMS", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
+        Public Function SendBinarySMS(ByVal serialNumber As String, ByVal smsKey As String, ByVal recipient As String, ByVal binaryContent As Byte(), ByVal extraParam As String, ByVal replyEmail As String, ByVal msgType As Integer, ByRef msgID As String) As Integer
+            Dim results() As Object = Me.Invoke("SendBinarySMS", New Object() {serialNumber, smsKey, recipient, binaryContent, extraParam, replyEmail, msgType, msgID})
+            msgID = CType(results(1),String)
+            Return CType(results(0),Integer)
+        End Function
+
+        <SoapDocumentMethodAttribute("http://xml.zentetro.com/CreateMMS", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
+        Public Function CreateMMS(ByVal serialNumber As String, ByVal smsKey As String, ByRef transId As String) As Integer
+            Dim results() As Object = Me.Invoke("CreateMMS", New Object() {serialNumber, smsKey, transId})
+            transId = CType(results(1),String)
+            Return CType(results(0),Integer)
+        End Function
+
+        <SoapDocumentMethodAttribute("http://xml.zentetro.com/AddMMSContent", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
+        Public Function AddMMSContent(ByVal serialNumber As String, ByVal smsKey As String, ByVal transId As String, ByVal content As Byte(), ByVal contentType As String, ByVal contentName As String) As Integer
+            Dim results() As Object = Me.Invoke("AddMMSContent", New Object() {serialNumber, smsKey, transId, content, contentType, contentName})
+            Return CType(results(0),Integer)
+        End Function
+
+        <SoapDocumentMethodAttribute("http://xml.zentetro.com/SendMMS", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
+        Public Function SendMMS(ByVal serialNumber As String, ByVal smsKey As String, ByVal transId As String, ByVal recipient As String, ByVal subject As String, ByVal replyEmail As String, ByRef msgID As String) As Integer
+            Dim results() As Object = Me.Invoke("SendMMS", New Object() {serialNumber, smsKey, transId, recipient, subject, replyEmail, msgID})
+            msgID = CType(results(1),String)
+            Return CType(results(0),Integer)
+        End Function
+
+        <SoapDocumentMethodAttribute("http://xml.zentetro.com/GetIncomingMessage", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
+        Public Function GetIncomingMessage(ByVal serialNumber As String, ByVal smsKey As String, ByVal replyEmail As String, ByRef sender As String, ByRef content As String, ByRef timestamp As String, ByRef repliesLeft As String) As Integer
+            Dim results() As Object = Me.Invoke("GetIncomingMessage", New Object() {serialNumber, smsKey, replyEmail, sender, content, timestamp, repliesLeft})
+            sender = CType(results(1),String)
+            content = CType(results(2),String)
+            timestamp = CType(results(3),String)
+            repliesLeft = CType(results(4),String)
+            Return CType(results(0),Integer)
+        End Function
+
+        <SoapDocumentMethodAttribute("http://xml.zentetro.com/DeleteSchedule", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
+        Public Function DeleteSchedule(ByVal serialNumber As String, ByVal smsKey As String, ByVal msgID As String) As Integer
+            Dim results() As Object = Me.Invoke("DeleteSchedule", New Object() {serialNumber, smsKey, msgID})
+            Return CType(results(0),Integer)
+        End Function
+    End Class
+
+    ''' <summary>
     ''' Shape of an account detail block exchanged with the service. The XML serializer matches
     ''' public property names to element names in this namespace, so renaming a property or changing
     ''' its case breaks matching with the service's XML.
