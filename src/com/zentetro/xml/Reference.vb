@@ -17,9 +17,13 @@ Namespace com.zentetro.xml
     Public Class ISOAPServerservice
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
 
+        ' Read once, when the class is first used: Mono's web services runtime may take over the
+        ' configuration system while a proxy is being built, after which appSettings reads empty.
+        Private Shared ReadOnly serviceUrl As String = System.Configuration.ConfigurationManager.AppSettings("BelnoRia.com.zentetro.xml.ISOAPServerservice")
+
         Public Sub New()
             MyBase.New
-            Me.Url = System.Configuration.ConfigurationManager.AppSettings("BelnoRia.com.zentetro.xml.ISOAPServerservice")
+            Me.Url = serviceUrl
         End Sub
 
         <SoapDocumentMethodAttribute("http://xml.zentetro.com/SendTextSMS", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
