@@ -4,8 +4,8 @@
 # stand-in when the window closes.
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build src/BelnoRia.vbproj -nologo -v q
-dotnet build stubs/SOAPServer/SOAPServer.vbproj -nologo -v q
+dotnet build src/BelnoRia.vbproj -nologo -v q -clp:ErrorsOnly
+dotnet build stubs/SOAPServer/SOAPServer.vbproj -nologo -v q -clp:ErrorsOnly
 dotnet stubs/SOAPServer/bin/Debug/net10.0/SOAPServer.dll &
 gateway=$!
 trap 'kill $gateway 2>/dev/null' EXIT

@@ -119,6 +119,12 @@ Public Class Form1
 
         End Try
     End Sub
+
+    'Each schedule box can be typed in while its Use SendSMS2 box is checked
+    Private Sub SMS2CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SMS2CheckBox.CheckedChanged, SendSMS2CheckBox.CheckedChanged
+        ScheduleTextBox.Enabled = SMS2CheckBox.Checked
+        ScheduleUTCTextBox.Enabled = SendSMS2CheckBox.Checked
+    End Sub
 #End Region
 
 #Region " WAPSI Methods"
@@ -174,7 +180,7 @@ Public Class Form1
 
                 nRet = brickSMS.GetIncomingMessages(_serialNumber, _smsKey, _replyEmail, sSender, sMsg, sTimeStamp, sMsgsLeft)
 
-                If (nRet = 0) Then
+                If (nRet <> 0) Then
                     MessageBox.Show(brickFunc.ErrorMessage(nRet))
                 Else
                     MessageBox.Show("1 incoming message received")
@@ -273,6 +279,8 @@ Public Class Form1
                     ' The result of ReadBinaryFile alone decides whether sending goes ahead.
                     blnPassed = brickFunc.ReadBinaryFile(sSelectedFile, btContent)
                 End If
+            Else
+                nSMSType = MessageType.Msg_RemoveOpLogo
             End If
 
             'Send the message if all relevant data collected
@@ -300,6 +308,7 @@ Public Class Form1
                         nRet = brickSMS.SendSMS2(_serialNumber, _smsKey, _recipient, btContent, _replyEmail, _
                                                              sRingToneOLogo, "", sDate, nSMSType, sMsgId)
                     End If
+                    MsgIdTextBox.Text = sMsgId
 
                     If (nRet = 0) Then
                         MessageBox.Show("Binary SMS successfully sent.")
@@ -510,6 +519,29 @@ Public Class Form1
             ProcessException(brickException)
         Finally
 
+        End Try
+    End Sub
+
+
+    'Shows the status of the message in the Message ID box
+    Private Sub CheckButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckButton.Click
+        Dim sStatus As String
+        Dim nRet As Integer
+        Dim brickFunc As New FormFunctions()
+        Dim brickSMS As New SMSFunctions()
+        Try
+            If (Me.ValidateParameters() = True) Then
+
+                nRet = brickSMS.GetMessageStatus(_serialNumber, _smsKey, MsgIdTextBox.Text.Trim(), sStatus)
+
+                If (nRet = 0) Then
+                    MsgStatusTextBox.Text = sStatus
+                Else
+                    MessageBox.Show(brickFunc.ErrorMessage(nRet))
+                End If
+            End If
+        Catch brickException As Exception
+            ProcessException(brickException)
         End Try
     End Sub
 

@@ -97,7 +97,18 @@ Public Class SMSFunctions
         Try
             Return SoapServer.DeleteSchedule(serialNumber, smsKey, msgID)
         Catch ex As Exception
-            Throw New Exception("Unable to get incoming messages.", ex)
+            Throw New Exception("Unable to delete schedule.", ex)
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The status comes back as text: Scheduled, Sent or Cancelled.
+    ''' </summary>
+    Public Function GetMessageStatus(ByVal serialNumber As String, ByVal smsKey As String, ByVal msgID As String, ByRef status As String) As Integer
+        Try
+            Return SoapServer.GetMessageStatus(serialNumber, smsKey, msgID, status)
+        Catch ex As Exception
+            Throw New Exception("Unable to get message status.", ex)
         End Try
     End Function
 

@@ -44,6 +44,19 @@ Public Class GatewayJobsTests
     End Sub
 
     <Fact>
+    Public Sub MessageStatus()
+        Dim msgId As String = "", status As String = ""
+        Dim tomorrow As String = Date.UtcNow.AddDays(1).ToString("yyyyMMdd:HH:mm:ss")
+        Assert.Equal(0, sms.SendSMS2(Serial, Key, Recipient, Nothing, Email, "", "", tomorrow, &HFF, msgId))
+        Assert.Equal(0, sms.GetMessageStatus(Serial, Key, msgId, status))
+        Assert.Equal("Scheduled", status)
+        Assert.Equal(0, sms.DeleteSchedule(Serial, Key, msgId))
+        Assert.Equal(0, sms.GetMessageStatus(Serial, Key, msgId, status))
+        Assert.Equal("Cancelled", status)
+        Assert.NotEqual(0, sms.GetMessageStatus(Serial, Key, "no-such-message", status))
+    End Sub
+
+    <Fact>
     Public Sub BinarySMS()
         Dim msgId As String = ""
         Assert.Equal(0, sms.SendBinarySMS(Serial, Key, Recipient, Bitmap(), "23415", Email, &H1582, msgId))

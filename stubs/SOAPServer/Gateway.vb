@@ -18,6 +18,7 @@ Public Interface ISOAPServer
     <OperationContract> Function SendMMS(serialNumber As String, smsKey As String, transId As String, recipient As String, subject As String, replyEmail As String, ByRef msgID As String) As Integer
     <OperationContract> Function GetIncomingMessage(serialNumber As String, smsKey As String, replyEmail As String, ByRef sender As String, ByRef content As String, ByRef timestamp As String, ByRef repliesLeft As String) As Integer
     <OperationContract> Function DeleteSchedule(serialNumber As String, smsKey As String, msgID As String) As Integer
+    <OperationContract> Function GetMessageStatus(serialNumber As String, smsKey As String, msgID As String, ByRef status As String) As Integer
 End Interface
 
 Public Class Gateway
@@ -181,6 +182,16 @@ Public Class Gateway
             Dim message = FindMessage(serialNumber, msgID)
             If message Is Nothing OrElse StatusOf(message) <> "Scheduled" Then Return FeatureNotAvailable
             message.Cancelled = True
+            Return Success
+        End SyncLock
+    End Function
+
+    Public Function GetMessageStatus(serialNumber As String, smsKey As String, msgID As String, ByRef status As String) As Integer Implements ISOAPServer.GetMessageStatus
+        SyncLock gate
+            If Not IsAccount(serialNumber, smsKey) Then Return InvalidAccount
+            Dim message = FindMessage(serialNumber, msgID)
+            If message Is Nothing Then Return FeatureNotAvailable
+            status = StatusOf(message)
             Return Success
         End SyncLock
     End Function

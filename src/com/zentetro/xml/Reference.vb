@@ -89,6 +89,13 @@ Namespace com.zentetro.xml
             Dim results() As Object = Me.Invoke("DeleteSchedule", New Object() {serialNumber, smsKey, msgID})
             Return CType(results(0),Integer)
         End Function
+
+        <SoapDocumentMethodAttribute("http://xml.zentetro.com/GetMessageStatus", RequestNamespace:="http://xml.zentetro.com", ResponseNamespace:="http://xml.zentetro.com", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>  _
+        Public Function GetMessageStatus(ByVal serialNumber As String, ByVal smsKey As String, ByVal msgID As String, ByRef status As String) As Integer
+            Dim results() As Object = Me.Invoke("GetMessageStatus", New Object() {serialNumber, smsKey, msgID, status})
+            status = CType(results(1),String)
+            Return CType(results(0),Integer)
+        End Function
     End Class
 
     ''' <summary>
