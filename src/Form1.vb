@@ -522,7 +522,6 @@ Public Class Form1
         End Try
     End Sub
 
-
     'Shows the status of the message in the Message ID box
     Private Sub CheckButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckButton.Click
         Dim sStatus As String
