@@ -17,8 +17,9 @@ Namespace com.zentetro.xml
     Public Class ISOAPServerservice
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
 
-        ' Read once, when the class is first used: Mono's web services runtime may take over the
-        ' configuration system while a proxy is being built, after which appSettings reads empty.
+        ' Read once, when the class is first used: under Mono, building a proxy can hand the
+        ' configuration system to the web runtime (it does in the test host), and appSettings then
+        ' reads empty.
         Private Shared ReadOnly serviceUrl As String = System.Configuration.ConfigurationManager.AppSettings("BelnoRia.com.zentetro.xml.ISOAPServerservice")
 
         Public Sub New()
