@@ -7,19 +7,19 @@ Public Class FormFunctions
 
         ' Fields are checked in order and the first empty one stops the check, so the user sees
         ' one message at a time.
-        If SerialNumber Is "" Then
+        If SerialNumber = "" Then
             MessageBox.Show("Please enter a serial number.")
             Return False
 
-        ElseIf SMSKey Is "" Then
+        ElseIf SMSKey = "" Then
             MessageBox.Show("Please enter an SMS Key.")
             Return False
 
-        ElseIf ReplyEmail Is "" Then
+        ElseIf ReplyEmail = "" Then
             MessageBox.Show("Please enter a reply email.")
             Return False
 
-        ElseIf Recipients Is "" Then
+        ElseIf Recipients = "" Then
             MessageBox.Show("Please eneter a recipient mobile.")
             Return False
         Else
@@ -105,14 +105,16 @@ Public Class FormFunctions
         ' True or throws and never returns False. A missing file, or one longer than 2,147,483,647
         ' bytes that CInt cannot convert, ends up here.
         Try
-            Dim sourceFileStream As New FileStream(filePath, FileMode.Open, FileAccess.Read)
-            Dim binReader As New BinaryReader(sourceFileStream)
-            ' The whole file is read into memory in one call, with its length setting the array
-            ' size.
-            contentArray = binReader.ReadBytes(CInt(sourceFileStream.Length()))
+            ' Using closes the file also when the length or the read fails.
+            Using sourceFileStream As New FileStream(filePath, FileMode.Open, FileAccess.Read)
+                Dim binReader As New BinaryReader(sourceFileStream)
+                ' The whole file is read into memory in one call, with its length setting the array
+                ' size.
+                contentArray = binReader.ReadBytes(CInt(sourceFileStream.Length()))
 
-            binReader.Close()
-            sourceFileStream.Close()
+                binReader.Close()
+                sourceFileStream.Close()
+            End Using
 
             Return True
 

@@ -121,12 +121,16 @@ Public Class SMSFunctions
 
     ''' <summary>
     ''' Declared without a return type, so it returns Object, and Nothing on every path. A Nothing
-    ''' argument returns at once. Otherwise ReleaseComObject is called until the returned count
-    ''' reaches zero.
+    ''' argument returns at once. A managed object, such as the SOAP proxy, is disposed. Otherwise
+    ''' ReleaseComObject is called until the returned count reaches zero.
     ''' </summary>
     Function DisposeObject(ByVal obj As Object)
         Try
             If obj Is Nothing Then Return Nothing
+            If Not IsComObject(obj) Then
+                CType(obj, IDisposable).Dispose()
+                Return Nothing
+            End If
             Dim IC As Integer
             IC = ReleaseComObject(obj)
             Do While IC > 0

@@ -1,7 +1,26 @@
 Imports System.IO
+Imports System.Windows.Forms
 Imports Xunit
 
 Public Class FormFunctionsTests
+
+    ''' <summary>
+    ''' Runs check while a timer closes each message box that it shows.
+    ''' </summary>
+    Private Shared Function WithMessageBoxesClosed(check As Func(Of Boolean)) As Boolean
+        Using closer As New Timer With {.Interval = 200}
+            AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().ToList().ForEach(Sub(box) box.Close())
+            closer.Start()
+            Return check()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ValidateParametersRejectsAFieldPassedAsNothing()
+        Dim func As New FormFunctions()
+        Assert.True(func.ValidateParameters("DEMO-0001", "demo-key", "tester@example.com", "+447700900123"))
+        Assert.False(WithMessageBoxesClosed(Function() func.ValidateParameters("DEMO-0001", "demo-key", Nothing, "+447700900123")))
+    End Sub
 
     <Theory>
     <InlineData(1, "Feature not available.")>

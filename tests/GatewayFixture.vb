@@ -9,7 +9,9 @@ Imports System.Net.Sockets
 Public Class GatewayFixture
     Implements IDisposable
 
-    Public ReadOnly Address As Uri = New Uri(System.Configuration.ConfigurationManager.AppSettings("BelnoRia.com.zentetro.xml.ISOAPServerservice"))
+    ' The proxy's own address: the proxy reads App.config once, before any proxy can empty
+    ' appSettings, so this holds whichever test built a proxy first.
+    Public ReadOnly Address As Uri = New Uri(New com.zentetro.xml.ISOAPServerservice().Url)
     Private ReadOnly server As Process
 
     Public Sub New()
