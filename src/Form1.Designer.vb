@@ -29,7 +29,7 @@ Partial Class Form1
     Friend WithEvents PictureTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SendSMS2CheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents SMSTypeLabel As System.Windows.Forms.Label
-    Friend WithEvents TradsIdLabel As System.Windows.Forms.Label
+    Friend WithEvents TransIdLabel As System.Windows.Forms.Label
     Friend WithEvents fPathLabel As System.Windows.Forms.Label
     Friend WithEvents SubjectLabel As System.Windows.Forms.Label
     Friend WithEvents ContentMMSLabel As System.Windows.Forms.Label
@@ -154,7 +154,7 @@ Partial Class Form1
         Me.ContentMMSLabel = New System.Windows.Forms.Label
         Me.SubjectLabel = New System.Windows.Forms.Label
         Me.fPathLabel = New System.Windows.Forms.Label
-        Me.TradsIdLabel = New System.Windows.Forms.Label
+        Me.TransIdLabel = New System.Windows.Forms.Label
         Me.TextRadioButton = New System.Windows.Forms.RadioButton
         Me.WAPSIPage = New System.Windows.Forms.TabPage
         Me.UrlTextBox = New System.Windows.Forms.TextBox
@@ -490,7 +490,7 @@ Partial Class Form1
         '
         'MMSPage
         '
-        Me.MMSPage.Controls.AddRange(New System.Windows.Forms.Control() {Me.MidiRadioButton, Me.SendMMSButton, Me.AddContentButton, Me.CreateMMSButton, Me.MMSBrowseButton, Me.BmpRadioButton, Me.GifRadioButton, Me.JpegRadioButton, Me.MMSTxtTextBox, Me.MMSSubjectTextBox, Me.fPathTextBox, Me.TransIdTextBox, Me.ContentMMSLabel, Me.SubjectLabel, Me.fPathLabel, Me.TradsIdLabel, Me.TextRadioButton})
+        Me.MMSPage.Controls.AddRange(New System.Windows.Forms.Control() {Me.MidiRadioButton, Me.SendMMSButton, Me.AddContentButton, Me.CreateMMSButton, Me.MMSBrowseButton, Me.BmpRadioButton, Me.GifRadioButton, Me.JpegRadioButton, Me.MMSTxtTextBox, Me.MMSSubjectTextBox, Me.fPathTextBox, Me.TransIdTextBox, Me.ContentMMSLabel, Me.SubjectLabel, Me.fPathLabel, Me.TransIdLabel, Me.TextRadioButton})
         Me.MMSPage.Location = New System.Drawing.Point(4, 22)
         Me.MMSPage.Name = "MMSPage"
         Me.MMSPage.Size = New System.Drawing.Size(360, 230)
@@ -605,12 +605,12 @@ Partial Class Form1
         Me.fPathLabel.TabIndex = 1
         Me.fPathLabel.Text = "File Path:"
         '
-        'TradsIdLabel
+        'TransIdLabel
         '
-        Me.TradsIdLabel.Location = New System.Drawing.Point(8, 16)
-        Me.TradsIdLabel.Name = "TradsIdLabel"
-        Me.TradsIdLabel.TabIndex = 0
-        Me.TradsIdLabel.Text = "Trans ID:"
+        Me.TransIdLabel.Location = New System.Drawing.Point(8, 16)
+        Me.TransIdLabel.Name = "TransIdLabel"
+        Me.TransIdLabel.TabIndex = 0
+        Me.TransIdLabel.Text = "Trans ID:"
         '
         'TextRadioButton
         '
