@@ -64,7 +64,7 @@ Public Class Form1
                 sMsg = MessageTextBox.Text.Trim()
                 sOriginator = OriginatorTextBox.Text.Trim()
 
-                ''' The originator is not available when subscribing to 2-way SMS
+                ' The originator is not available when subscribing to 2-way SMS
                 If (TwoWayRadioBtn.Checked = False And sOriginator = "") Then
                     MessageBox.Show("Please enter the originator before continuing.", "Invalid Information")
                 ElseIf (sMsg = "") Then
@@ -84,11 +84,10 @@ Public Class Form1
                                                         nMsgType, sMsgId)
                     Else
                         Dim btContent() As Byte
-                        Dim sDate As Object = ""
                         ' ASCII encoding turns every character outside 0 to 127 into a '?' byte.
-                        btContent = System.Text.ASCIIEncoding.ASCII.GetBytes(sMsg)
+                        btContent = Encoding.ASCII.GetBytes(sMsg)
 
-                        sDate = ScheduleTextBox.Text.Trim()
+                        Dim sDate As String = ScheduleTextBox.Text.Trim()
                         ' The designer preloads this hint text, so an untouched box means no
                         ' schedule and an empty date is sent.
                         If (sDate = "YYYYMMDD:HH:MM:SS") Then
@@ -210,7 +209,7 @@ Public Class Form1
 
         Try
             'Initilise ans display the file dialogue
-            fdFileDialog = New openFileDialog
+            fdFileDialog = New OpenFileDialog
             ' Only bitmaps are offered here. A path typed by hand is read as it stands.
             fdFileDialog.Filter = "bitmap files (*.bmp)|*.bmp"
             result = fdFileDialog.ShowDialog()
@@ -570,8 +569,7 @@ Public Class Form1
     Private Sub ProcessException(ByVal ex As Exception)
         ' Builds one message from the whole inner-exception chain, one line per exception,
         ' outermost first.
-        Dim sMsg As Object = ""
-        sMsg = ex.Message
+        Dim sMsg As String = ex.Message
 
         While (Not (ex.InnerException Is Nothing))
             ex = ex.InnerException
