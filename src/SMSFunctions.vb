@@ -131,10 +131,10 @@ Public Class SMSFunctions
                 CType(obj, IDisposable).Dispose()
                 Return Nothing
             End If
-            Dim IC As Integer
-            IC = ReleaseComObject(obj)
-            Do While IC > 0
-                IC = ReleaseComObject(obj)
+            Dim refCount As Integer
+            refCount = ReleaseComObject(obj)
+            Do While refCount > 0
+                refCount = ReleaseComObject(obj)
             Loop
         Catch ex As Exception
             ' Any release failure surfaces with this message and the original as InnerException.
